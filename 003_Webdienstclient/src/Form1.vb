@@ -1,0 +1,48 @@
+Imports System.Windows.Forms
+
+Public Class Form1
+
+    Public Sub New()
+        MyBase.New()
+
+        'Dieser Aufruf ist für den Windows Form-Designer erforderlich.
+        InitializeComponent()
+
+        'Fügen Sie alle Initialisierungen nach dem Aufruf von InitializeComponent() hinzu
+
+    End Sub
+
+    <STAThread()> _
+    Public Overloads Shared Sub Main()
+        Application.Run(New Form1)
+    End Sub
+
+    Private Sub Button1_Click(ByVal sender As System.Object, _
+       ByVal e As System.EventArgs) Handles Button1.Click
+
+        Dim eingabe As String
+        Dim waehrung As Double
+        Dim euro As Double
+
+        Dim meinRechner As _
+           Webdienstclient.WaehrungsrechnerWebdienst.Waehrungsrechner
+
+        meinRechner = _
+           New Webdienstclient.WaehrungsrechnerWebdienst.Waehrungsrechner
+
+        eingabe = InputBox("Geben Sie Ihren Betrag in Euro an:", _
+                           "Waehrungsrechner", "")
+
+        ' Implicit String-to-Double conversion uses the current culture. An empty string, returned
+        ' when the box is cancelled, throws InvalidCastException.
+        euro = eingabe
+
+        ' This call is synchronous, so the UI thread waits until the service answers or times out.
+        waehrung = CDbl(meinRechner.konvertiereWaehrung(CDbl(euro)))
+
+        MessageBox.Show(euro.ToString("C") & " entsprechen " & _
+                         waehrung.ToString("0.00") & _
+                        " Altair-Dollar", "Ergebnis Ihrer Währungsumrechnung")
+
+    End Sub
+End Class
