@@ -1,0 +1,5 @@
+using System;
+using XmlLesenAssembly;
+
+// Prints the commission rate read from C:\Provision.xml (in the current directory on Linux).
+Console.WriteLine(XmlLesen.ProvisionAusXmlLesen());
