@@ -234,7 +234,7 @@ Public Class frmBenutzeroberflaeche
 
             'Berichtsdefinition in Bytearray einlesen
             Dim stream As System.IO.FileStream = System.IO.File.OpenRead(tbxRdlSpeicherort.Text)
-            rdl = New Byte(CInt(stream.Length)) {}
+            rdl = New Byte(CInt(stream.Length) - 1) {}
             stream.Read(rdl, 0, CType(stream.Length, Integer))
             stream.Close()
         Catch e1 As System.IO.IOException
