@@ -12,7 +12,7 @@ Module Programm
         SqlServer.Starte(Path.Combine(AppContext.BaseDirectory, "AdventureWorks2000.sql"))
         Berichtsserver.Katalog = If(Environment.GetEnvironmentVariable("BERICHTSSERVER_KATALOG"), Path.Combine(Path.GetTempPath(), "Berichtskatalog"))
         Directory.CreateDirectory(Path.Combine(Berichtsserver.Katalog, "SampleReports"))
-        Waehrungsrechner.Kurs = CDbl(If(Environment.GetEnvironmentVariable("WAEHRUNGSRECHNER_KURS"), "1.5"))
+        Waehrungsrechner.Kurs = Val(If(Environment.GetEnvironmentVariable("WAEHRUNGSRECHNER_KURS"), "1.5"))
 
         Dim listener As New HttpListener()
         listener.Prefixes.Add("http://+:80/")
