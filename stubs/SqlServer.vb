@@ -52,7 +52,7 @@ Module SqlServer
                             Sende(strom, FuehreAus(Encoding.Unicode.GetString(daten, kopflaenge, daten.Length - kopflaenge)))
                     End Select
                 Loop
-            Catch ex As Exception When TypeOf ex Is IOException OrElse TypeOf ex Is EndOfStreamException
+            Catch ex As IOException
                 ' The client closed the connection.
             End Try
         End Using
