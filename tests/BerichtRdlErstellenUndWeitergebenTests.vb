@@ -1,4 +1,4 @@
-Imports BerichtRdlErstellenUndWeitergeben
+﻿Imports BerichtRdlErstellenUndWeitergeben
 Imports <xmlns="http://schemas.microsoft.com/sqlserver/reporting/2003/10/reportdefinition">
 Imports <xmlns:rd="http://schemas.microsoft.com/SQLServer/reporting/reportdesigner">
 
@@ -27,7 +27,8 @@ Public Class BerichtRdlErstellenUndWeitergebenTests
     <Fact>
     Public Sub RdlErstellen_schreibt_eine_Tabelle_aus_den_Spalten_ohne_rowguid()
         Dim datei = Path.GetTempFileName()
-        Assert.Equal({"Datei " & datei & " geschrieben."}, Klicke("btnRdlErstellen", "tbxSqlVerbindung", Verbindung, "tbxRdlSpeicherort", datei))
+        Dim anweisung = "SELECT * FROM contact WHERE ContactID < 3"
+        Assert.Equal({"Datei " & datei & " geschrieben."}, Klicke("btnRdlErstellen", "tbxSqlVerbindung", Verbindung, "tbxSqlAnweisung", anweisung, "tbxRdlSpeicherort", datei))
 
         Dim rdl = XDocument.Load(datei)
         Dim spalten = {"ContactID", "Title", "FirstName", "LastName", "EmailPromotion"}
@@ -38,15 +39,27 @@ Public Class BerichtRdlErstellenUndWeitergebenTests
         Assert.Equal(spalten, rdl...<Field>.Select(Function(feld) feld.@Name))
         Assert.Equal("System.Int32", rdl...<Field>.First().<rd:TypeName>.Value)
         Assert.Equal("System.String", rdl...<Field>(1).<rd:TypeName>.Value)
+        Assert.Equal(anweisung, rdl...<CommandText>.Value)
+    End Sub
+
+    <Fact>
+    Public Sub RdlErstellen_ein_zweites_Mal_nimmt_nur_die_Spalten_der_neuen_Anweisung()
+        Dim datei = Path.GetTempFileName()
+        Using dialoge As New Dialogantwort(), form As New frmBenutzeroberflaeche()
+            form.Show()
+            form.Controls("tbxSqlVerbindung").Text = Verbindung
+            form.Controls("tbxRdlSpeicherort").Text = datei
+            CType(form.Controls("btnRdlErstellen"), Button).PerformClick()
+            form.Controls("tbxSqlAnweisung").Text = "SELECT Title FROM contact"
+            CType(form.Controls("btnRdlErstellen"), Button).PerformClick()
+        End Using
+        Assert.Equal({"Title"}, XDocument.Load(datei)...<Field>.Select(Function(feld) feld.@Name))
     End Sub
 
     <Fact>
     Public Sub RdlErstellen_zeigt_den_Fehler_des_Servers()
-        ' After the message the click goes on without data; only the message is checked here.
-        Using dialoge As New Dialogantwort()
-            Record.Exception(Function() Klicke(dialoge, "btnRdlErstellen", {"tbxSqlVerbindung", Verbindung, "tbxSqlAnweisung", "SELECT * FROM gibtsnicht"}))
-            Assert.Contains("no such table: gibtsnicht", dialoge.Texte.First())
-        End Using
+        Dim texte = Klicke("btnRdlErstellen", "tbxSqlVerbindung", Verbindung, "tbxSqlAnweisung", "SELECT * FROM gibtsnicht")
+        Assert.Contains("no such table: gibtsnicht", texte.Single())
     End Sub
 
     <Fact>

@@ -48,6 +48,12 @@ Public Class frmBenutzeroberflaeche
         'Datenquelle abfragen und Ergebnisse in DataSet einlesen
         getData()
 
+        'Ohne Ergebnis keine Berichtsdefinition
+        If _ds.Tables.Count = 0 Then
+            Windows.Forms.Cursor.Current = Cursors.Default
+            Exit Sub
+        End If
+
         'XML-Zeichenfolge in XML formatiertem Text aufbauen
         _sRdl = "<?xml version=""1.0"" encoding=""utf-8""?>" & _
                 "<Report xmlns=""http://schemas.microsoft.com/sqlserver/reporting/2003/10/reportdefinition"" " & _
@@ -56,7 +62,7 @@ Public Class frmBenutzeroberflaeche
                 "<DataSource Name=""" & _sDataSourceName & """>" & _
                 "<ConnectionProperties>" & _
                 "<DataProvider>SQL</DataProvider>" & _
-                "<ConnectString>" & tbxSqlVerbindung.Text & "</ConnectString>" & _
+                "<ConnectString>" & System.Security.SecurityElement.Escape(tbxSqlVerbindung.Text) & "</ConnectString>" & _
                 "<IntegratedSecurity>true</IntegratedSecurity>" & _
                 "</ConnectionProperties>" & _
                 "</DataSource>" & _
@@ -168,7 +174,7 @@ Public Class frmBenutzeroberflaeche
         ' columns the fields describe.
         _sRdl &= "<Query>" & _
                  "<DataSourceName>" & _sDataSourceName & "</DataSourceName>" & _
-                 "<CommandText>" & tbxSqlAnweisung.Text & "</CommandText>" & _
+                 "<CommandText>" & System.Security.SecurityElement.Escape(tbxSqlAnweisung.Text) & "</CommandText>" & _
                  "</Query>" & _
                  "</DataSet>" & _
                  "</DataSets>" & _
@@ -193,10 +199,11 @@ Public Class frmBenutzeroberflaeche
             sqlConnection1.ConnectionString = tbxSqlVerbindung.Text
             sqlCommand1.Connection = sqlConnection1
             _sqlDataAdapter.SelectCommand = sqlCommand1
-            ' Fill opens the connection itself and closes it again afterwards.
+            ' Fill opens the connection itself and closes it again afterwards. The DataSet is
+            ' emptied first, so it holds only this statement's columns, or no table if it fails.
+            _ds.Reset()
             _sqlDataAdapter.Fill(_ds)
-        Catch err As SqlClient.SqlException
-            ' Only SqlException is caught, so _ds keeps whatever it held before.
+        Catch err As Exception
             MessageBox.Show(err.Message)
         End Try
 
@@ -238,7 +245,9 @@ Public Class frmBenutzeroberflaeche
             stream.Read(rdl, 0, CType(stream.Length, Integer))
             stream.Close()
         Catch e1 As System.IO.IOException
-            Console.WriteLine(e1.Message)
+            MessageBox.Show(e1.Message)
+            Windows.Forms.Cursor.Current = Cursors.Default
+            Exit Sub
         End Try
 
         Try
