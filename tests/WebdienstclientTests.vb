@@ -1,4 +1,4 @@
-Imports Webdienstclient
+﻿Imports Webdienstclient
 
 Public Class WebdienstclientTests
 
@@ -22,9 +22,12 @@ Public Class WebdienstclientTests
     End Sub
 
     <Fact>
-    Public Sub Abgebrochene_Eingabe_endet_in_InvalidCastException()
+    Public Sub Text_ohne_Zahl_wird_gemeldet_und_Abbrechen_endet_still()
+        Using dialoge As New Dialogantwort("zwölf")
+            Assert.Contains("zwölf", Klicke(dialoge).Last())
+        End Using
         Using dialoge As New Dialogantwort()
-            Assert.Throws(Of InvalidCastException)(Sub() Klicke(dialoge))
+            Assert.Single(Klicke(dialoge))
         End Using
     End Sub
 

@@ -33,9 +33,15 @@ Public Class Form1
         eingabe = InputBox("Geben Sie Ihren Betrag in Euro an:", _
                            "Waehrungsrechner", "")
 
-        ' Implicit String-to-Double conversion uses the current culture. An empty string, returned
-        ' when the box is cancelled, throws InvalidCastException.
-        euro = eingabe
+        ' Cancelling the box returns an empty string, which ends the click. Other text is converted
+        ' with the current culture; text that is no number is refused with the conversion's message.
+        If eingabe = "" Then Exit Sub
+        Try
+            euro = eingabe
+        Catch err As InvalidCastException
+            MessageBox.Show(err.Message, "Waehrungsrechner")
+            Exit Sub
+        End Try
 
         ' This call is synchronous, so the UI thread waits until the service answers or times out.
         waehrung = CDbl(meinRechner.konvertiereWaehrung(CDbl(euro)))
