@@ -54,8 +54,11 @@ Public Class frmBerichtAlsExcelRendern
 
         ' Store the rendered report.
         fs = File.Create(Me.txtAusgabedateiname.Text)
-        fs.Write(result, 0, result.Length)
-        fs.Close()
+        Try
+            fs.Write(result, 0, result.Length)
+        Finally
+            fs.Close()
+        End Try
 
         Cursor.Current = Cursors.Default
     End Sub
