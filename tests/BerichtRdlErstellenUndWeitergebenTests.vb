@@ -1,4 +1,4 @@
-﻿Imports BerichtRdlErstellenUndWeitergeben
+Imports BerichtRdlErstellenUndWeitergeben
 Imports <xmlns="http://schemas.microsoft.com/sqlserver/reporting/2003/10/reportdefinition">
 Imports <xmlns:rd="http://schemas.microsoft.com/SQLServer/reporting/reportdesigner">
 

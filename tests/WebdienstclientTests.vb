@@ -1,4 +1,4 @@
-﻿Imports Webdienstclient
+Imports Webdienstclient
 
 Public Class WebdienstclientTests
 
