@@ -8,15 +8,13 @@ namespace XmlLesenAssembly
     {
         public static double ProvisionAusXmlLesen()
         {
-            double ProvisionAusXmlLesenRet = default(double);
-            ((FileIOPermission)new FileIOPermission(FileIOPermissionAccess.Read, "C:\\Provision.xml")).Assert();
+            new FileIOPermission(FileIOPermissionAccess.Read, "C:\\Provision.xml").Assert();
 
             var doc = new XmlDocument();
             // No resolver, so external DTDs and entities are never fetched while loading.
             doc.XmlResolver = null;
             doc.Load("C:\\Provision.xml");
-            ProvisionAusXmlLesenRet = Convert.ToDouble(doc.DocumentElement.ChildNodes.Item(0).InnerText);
-            return ProvisionAusXmlLesenRet;
+            return Convert.ToDouble(doc.DocumentElement.ChildNodes.Item(0).InnerText);
         }  // ProvisionAusXmlLesen
     }  // XmlLesen
 }  // XmlLesenAssembly
