@@ -44,7 +44,7 @@ Public Class Form1
         End Try
 
         ' This call is synchronous, so the UI thread waits until the service answers or times out.
-        waehrung = CDbl(meinRechner.konvertiereWaehrung(CDbl(euro)))
+        waehrung = CDbl(meinRechner.konvertiereWaehrung(euro))
 
         MessageBox.Show(euro.ToString("C") & " entsprechen " & _
                          waehrung.ToString("0.00") & _
