@@ -233,7 +233,7 @@ Public Class frmBenutzeroberflaeche
         ' The request runs under the current Windows user's credentials.
         rs.Credentials = System.Net.CredentialCache.DefaultCredentials
 
-        Dim rdl As [Byte]() = Nothing
+        Dim rdl As Byte() = Nothing
         Dim warnings As Berichtsserver.Warning() = Nothing
         Dim sReportname As String = tbxBerichtname.Text
 
@@ -256,7 +256,7 @@ Public Class frmBenutzeroberflaeche
             MessageBox.Show("Bericht wurde erfolgreich weitergegeben.")
         Catch err As System.Web.Services.Protocols.SoapException
             ' The SOAP fault detail carries the server's error XML.
-            MessageBox.Show("Bericht konnte nicht weitergegeben werden: " & err.Detail.InnerXml.ToString)
+            MessageBox.Show("Bericht konnte nicht weitergegeben werden: " & err.Detail.InnerXml)
             'Cursor wieder auf Standardanzeige setzen
             Windows.Forms.Cursor.Current = Cursors.Default
         Catch exc As Exception
